@@ -1,0 +1,57 @@
+Imports System.Reflection
+
+''' <summary>
+''' The steps the tests share: TankMate.cfg beside the exe, the program's start, and the answers to
+''' its dialogs.
+''' </summary>
+Module Helpers
+    Public ReadOnly Cfg As String = IO.Path.Combine(Application.StartupPath, "TankMate.cfg")
+
+    ''' <summary>A date n days before today, in the form the program writes.</summary>
+    Function Ago(n As Integer) As String
+        Return CStr(Today.AddDays(-n))
+    End Function
+
+    ''' <summary>Empties the settings and writes TankMate.cfg from the lines given (none: no file).</summary>
+    Sub Fresh(ParamArray lines As String())
+        Try : DeleteSetting("TankMate") : Catch : End Try
+        IO.File.Delete(Cfg)
+        If lines.Length > 0 Then IO.File.WriteAllText(Cfg, Join(lines, vbCrLf))
+    End Sub
+
+    ''' <summary>Creates and shows the main form as My.Application does, so Form1_Load runs.</summary>
+    Function Start(Optional shown As List(Of String) = Nothing) As Form1
+        Dim app As New Global.TankMate.My.MyApplication
+        Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
+        GetType(Global.TankMate.My.MyApplication).GetMethod("OnCreateMainForm", flags).Invoke(app, Nothing)
+        Dim f As Form1 = GetType(Global.TankMate.My.MyApplication).GetProperty("MainForm", flags).GetValue(app)
+        Dim texts = Answer(Sub() f.Show())
+        If shown IsNot Nothing Then shown.AddRange(texts)
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Runs act and answers every dialog that it opens with the dialog's accept button; returns the
+    ''' dialogs' texts in order.
+    ''' </summary>
+    Function Answer(act As Action) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim t As New Timer With {.Interval = 250}
+        AddHandler t.Tick,
+            Sub()
+                For Each d As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                    If TypeOf d Is Form1 Then Continue For
+                    Dim msg = d.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    seen.Add(If(msg Is Nothing, d.Text, msg.GetValue(d)))
+                    If d.AcceptButton Is Nothing Then d.Close() Else d.AcceptButton.PerformClick()
+                Next
+            End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+End Module
