@@ -111,7 +111,10 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TList_AfterLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs) Handles TList.AfterLabelEdit
-        nochar(TList.SelectedItems.Item(0).Text, "|")
+        Dim nm As String = e.Label & ""
+        nochar(nm, "|")
+        ' The list writes e.Label into the item after this event, so a stripped name replaces it.
+        If nm <> e.Label Then e.CancelEdit = True : TList.Items(e.Item).Text = nm
     End Sub
 
     ''' <summary>
