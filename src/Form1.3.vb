@@ -133,5 +133,7 @@ Partial Public Class Form1
         ' opening.
         WarnDayBefore.Enabled = (startupCB.Checked And (AllwaysOpenCB.Checked = False))
         GrdLines.Checked = TList.GridLines
+        ' TrueDate sets only ds2; unchecking it from code leaves its partner unchecked too.
+        ds1.Checked = Not ds2.Checked
     End Sub
 End Class

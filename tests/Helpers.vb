@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports Microsoft.Win32
 
 ''' <summary>
 ''' The steps the tests share: TankMate.cfg beside the exe, the program's start, and the answers to
@@ -6,15 +7,22 @@ Imports System.Reflection
 ''' </summary>
 Module Helpers
     Public ReadOnly Cfg As String = IO.Path.Combine(Application.StartupPath, "TankMate.cfg")
+    Public Const RunKey As String = "Software\Microsoft\Windows\CurrentVersion\Run"
 
     ''' <summary>A date n days before today, in the form the program writes.</summary>
     Function Ago(n As Integer) As String
         Return CStr(Today.AddDays(-n))
     End Function
 
-    ''' <summary>Empties the settings and writes TankMate.cfg from the lines given (none: no file).</summary>
+    ''' <summary>
+    ''' Empties the settings and the Run value, and writes TankMate.cfg from the lines given (none: no
+    ''' file).
+    ''' </summary>
     Sub Fresh(ParamArray lines As String())
         Try : DeleteSetting("TankMate") : Catch : End Try
+        Using run = Registry.CurrentUser.OpenSubKey(RunKey, True)
+            run.DeleteValue("TankMate Checker", False)
+        End Using
         IO.File.Delete(Cfg)
         If lines.Length > 0 Then IO.File.WriteAllText(Cfg, Join(lines, vbCrLf))
     End Sub
@@ -31,10 +39,10 @@ Module Helpers
     End Function
 
     ''' <summary>
-    ''' Runs act and answers every dialog that it opens with the dialog's accept button; returns the
-    ''' dialogs' texts in order.
+    ''' Runs act and answers every dialog that it opens with the dialog's accept button, after typing
+    ''' typed into a file dialog's name box; returns the dialogs' texts in order.
     ''' </summary>
-    Function Answer(act As Action) As List(Of String)
+    Function Answer(act As Action, Optional typed As String = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim t As New Timer With {.Interval = 250}
         AddHandler t.Tick,
@@ -43,6 +51,11 @@ Module Helpers
                     If TypeOf d Is Form1 Then Continue For
                     Dim msg = d.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                     seen.Add(If(msg Is Nothing, d.Text, msg.GetValue(d)))
+                    If typed IsNot Nothing Then
+                        For Each box In Descendants(d).OfType(Of ComboBox).Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                            box.Text = typed
+                        Next
+                    End If
                     If d.AcceptButton Is Nothing Then d.Close() Else d.AcceptButton.PerformClick()
                 Next
             End Sub
@@ -53,5 +66,9 @@ Module Helpers
             t.Dispose()
         End Try
         Return seen
+    End Function
+
+    Private Function Descendants(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(child) Descendants(child).Concat({child}))
     End Function
 End Module
