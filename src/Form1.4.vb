@@ -458,9 +458,9 @@ Partial Public Class Form1
         FD1.FileName = appN & "_Settings.txt"
         If FD1.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
         Dim tst As String = My.Computer.FileSystem.ReadAllText(FD1.FileName)
-        ' Splitting on CR leaves the LF at the start of each line, which Trim removes. The file
-        ' needs at least three lines: alert sound, main sound, volume.
-        Dim tstA As Array = tst.Split(vbCr)
+        ' The LFs are dropped before splitting on CR; Trim removes only spaces. The file needs at
+        ' least three lines: alert sound, main sound, volume.
+        Dim tstA As Array = tst.Replace(vbLf, "").Split(vbCr)
         TASt.Text = Trim(tstA(0))
         MASt.Text = Trim(tstA(1))
         Vlab.Text = Trim(tstA(2))

@@ -8,7 +8,7 @@ Partial Public Class Form1
         If (FD1.ShowDialog = Windows.Forms.DialogResult.OK) = False Then Exit Sub
         If My.Computer.FileSystem.FileExists(FD1.FileName) = False Then MsgBox("file not found..." & vbCrLf & FD1.FileName) : Exit Sub
         Dim file As String = My.Computer.FileSystem.ReadAllText(FD1.FileName)
-        Dim part As Array = file.Split(vbCrLf)
+        Dim part As Array = file.Split(vbCrLf.ToCharArray())
         Dim Line As Array
         Dim Dimens As Array
         Dim Nme As String
@@ -24,7 +24,7 @@ Partial Public Class Form1
                 itm.SubItems.Add(Line(1))
                 itm.SubItems.Add(ltrs(Dimens(0), Dimens(1), Dimens(2)))
                 itm.SubItems.Add(Line(2))
-                itm.SubItems.Add("")
+                itm.SubItems.Add(DDif(CDate(Line(2))))
                 itm.SubItems.Add(Line(3))
                 itm.SubItems.Add(DateAdd(DateInterval.DayOfYear, CDbl(Line(3)), CDate(Line(2))))
                 If Line.Length = 4 Then
