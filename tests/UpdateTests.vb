@@ -1,0 +1,62 @@
+Public Class UpdateTests
+    Private Shared ReadOnly Beside As String = Application.StartupPath
+
+    ''' <summary>
+    ''' Starts the update site's stand-in on the port that http_proxy names, serving a new folder
+    ''' that holds the files given as name, content pairs.
+    ''' </summary>
+    Private Shared Function Serve(ParamArray files As String()) As Process
+        Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
+        For i = 0 To files.Length - 1 Step 2
+            Dim path = IO.Path.Combine(folder, files(i))
+            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(path))
+            IO.File.WriteAllText(path, files(i + 1))
+        Next
+        Dim port = New Uri(Environment.GetEnvironmentVariable("http_proxy")).Port
+        Dim server = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(Beside, "UpdateServer.exe") & """ """ & folder & """ " & port) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        server.StandardOutput.ReadLine()
+        Return server
+    End Function
+
+    Private Shared Function CheckForUpdates(f As Form1) As List(Of String)
+        f.Tab1.SelectTab(f.SettingsTab)
+        Return Answer(Sub() Record.Exception(AddressOf f.updateB.PerformClick))
+    End Function
+
+    <Fact>
+    Sub UpToDateIsSaidAndTheButtonDisabled()
+        Fresh()
+        Using site = Serve("Current_Version.txt", "1.01"), f = Start()
+            Dim shown = CheckForUpdates(f)
+            site.Kill()
+            Assert.Equal({"Your Version is up to date" & vbCrLf & "  Your Ver: 1.1" & vbCrLf & "Latest Ver: 1.1"}, shown)
+            Assert.Equal("Your Version is" & vbCrLf & "up to date", f.UpdStatus.Text)
+            Assert.False(f.updateB.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub ANewerVersionIsShownAndDownloadedBesideTheExe()
+        Dim readme = "TankMate" & vbCrLf & "Version History:" & vbCrLf & "1.02 faster" & vbCrLf & vbCrLf & vbCrLf & "Thanks"
+        Fresh()
+        Using site = Serve("Current_Version.txt", "1.02", "Readme.txt", readme, "Latest Executable/TankMate.exe", "new exe"), f = Start()
+            Dim shown = CheckForUpdates(f)
+            site.Kill()
+            Assert.Contains("Latest Ver: 1.2" & vbCrLf & vbCrLf & "Latest Version History:" & vbCrLf & "1.02 faster" & vbCrLf & vbCrLf, shown.Single())
+            Assert.Equal("new exe", IO.File.ReadAllText(IO.Path.Combine(Beside, "TankMate_Latest.exe")))
+            Assert.Equal(readme, IO.File.ReadAllText(IO.Path.Combine(Beside, "Readme.txt")))
+            Assert.Contains("rename TankMate_Latest.exe TankMate.exe", IO.File.ReadAllText(IO.Path.Combine(Beside, "TankMate_upd.bat")))
+        End Using
+        For Each written In {"TankMate_Latest.exe", "Readme.txt", "TankMate_upd.bat"}
+            IO.File.Delete(IO.Path.Combine(Beside, written))
+        Next
+    End Sub
+
+    <Fact>
+    Sub ASiteThatDoesNotAnswerGivesAnError()
+        Fresh()
+        Using f = Start()
+            Assert.StartsWith("Internet update ERROR!!", CheckForUpdates(f).Single())
+        End Using
+    End Sub
+End Class
