@@ -10,7 +10,7 @@ Public Class StartTests
             Assert.Equal("20", f.TList.Items(0).SubItems(4).Text)
             Assert.Equal("3", f.TList.Items(1).SubItems(4).Text)
             Assert.True(f.Timer1.Enabled)
-            Assert.Equal("1.01", f.VERLAB.Text)
+            Assert.Equal({"TankMate 1.0.0.1", "TankMate version  1.0.0.1", "1.01"}, {f.Text, f.AboutVer.Text, f.VERLAB.Text})
         End Using
     End Sub
 End Class
