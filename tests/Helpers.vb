@@ -14,6 +14,12 @@ Module Helpers
         Return CStr(Today.AddDays(-n))
     End Function
 
+    ''' <summary>The tanks in the list, one line each: every column, then the comment, joined by '|'.</summary>
+    Function Rows(f As Form1) As String()
+        Return f.TList.Items.Cast(Of ListViewItem).Select(
+            Function(i) Join(i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray(), "|") & "|" & CStr(i.Tag)).ToArray()
+    End Function
+
     ''' <summary>
     ''' Empties the settings and the Run value, and writes TankMate.cfg from the lines given (none: no
     ''' file).

@@ -34,8 +34,7 @@ Public Class MainPageTests
         Fresh()
         Using f = Start()
             f.AdB.PerformClick()
-            Assert.Equal({"New Tank", "48x12x12", "113", CStr(Today), "0", "14", CStr(Today.AddDays(14))},
-                         f.TList.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))
+            Assert.Equal({"New Tank|48x12x12|113|" & CStr(Today) & "|0|14|" & CStr(Today.AddDays(14)) & "|"}, Rows(f))
             f.wv.Value = 10 : f.hv.Value = 10 : f.dv.Value = 10
             f.SetSZ.PerformClick()
             Assert.Equal("10x10x10", Cell(f, 0, 1))

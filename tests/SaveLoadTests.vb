@@ -3,11 +3,6 @@ Imports Microsoft.Win32
 Public Class SaveLoadTests
     Private Shared ReadOnly Exe As String = IO.Path.Combine(Application.StartupPath, "TankMate.exe")
 
-    Private Shared Function Rows(f As Form1) As String()
-        Return f.TList.Items.Cast(Of ListViewItem).Select(
-            Function(i) Join(i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray(), "|") & "|" & CStr(i.Tag)).ToArray()
-    End Function
-
     <Fact>
     Sub CloseSavesTanksAndSettingsThatTheNextStartLoads()
         Fresh("[TankList]", "Reef|48x12x12|" & Ago(20) & "|0|14|old fish", "Nano|10x10x10|" & Ago(3) & "|0|7|")

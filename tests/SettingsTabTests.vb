@@ -66,12 +66,11 @@ Public Class SettingsTabTests
         IO.File.Delete(file)
         Using f = Settings("[TankList]", "Reef|48x12x12|" & Ago(20) & "|0|14|old fish", "Nano|10x10x10|" & Ago(3) & "|0|7|",
                            "[Settings]", "PopUps=False")
-            Dim tanks = Function() f.TList.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).Concat({CStr(i.Tag)})).ToList()
-            Dim exported = tanks()
+            Dim exported = Rows(f)
             Answer(Sub() f.ExpLst.PerformClick(), file)
             f.TList.Items.Clear()
             Answer(Sub() f.ImpLst.PerformClick(), file)
-            Assert.Equal(exported, tanks())
+            Assert.Equal(exported, Rows(f))
         End Using
     End Sub
 
