@@ -78,12 +78,12 @@ Partial Public Class Form1
                 If NoDBUG Then
                     If VolBar.Value > 0 Then My.Computer.Audio.PlaySystemSound(SystemSounds.Asterisk)
                 End If
-            ElseIf Not AllwaysOpenCB.Checked And Not (allOK And WarnDayBefore.Enabled) Then
+            ElseIf Not AllwaysOpenCB.Checked And Not (allOK And WarnDayBefore.Enabled And WarnDayBefore.Checked) Then
                 Me.Close()
             End If
         End If
         If cnt > 0 Then Timer1.Enabled = True
-        If allOK And WarnDayBefore.Enabled And cnt = 0 Then MsgBox("Water Change Tomorrow..")
+        If allOK And WarnDayBefore.Enabled And WarnDayBefore.Checked And cnt = 0 Then MsgBox("Water Change Tomorrow..")
         hold = False
         If updChk.Checked Then updateB_Click(0, Nothing)
         calculate()

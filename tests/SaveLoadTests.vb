@@ -113,9 +113,16 @@ Public Class SaveLoadTests
         End Using
         Assert.Equal(tank, IO.File.ReadAllLines(Cfg)(1))
         Assert.Equal("none", GetSetting("TankMate", "Config", "ConfigFile", "none"))
+        Dim tomorrow = "Nano|10x10x10|" & Ago(6) & "|0|7|"
+        Using p = LaunchAtStartup("[TankList]", tomorrow, "[Settings]", "WarnDayBefore=False")
+            Assert.True(p.WaitForExit(15000))
+        End Using
+        Dim shown As New List(Of String)
+        Start(shown).Dispose()
+        Assert.DoesNotContain("Water Change Tomorrow..", shown)
         For Each cfgLines In {({"[TankList]", "Nano|10x10x10|" & Ago(9) & "|0|7|", "[Settings]", "PopUps=False"}),
                               ({"[TankList]", tank, "[Settings]", "AllwaysOpen=True"}),
-                              ({"[TankList]", "Nano|10x10x10|" & Ago(6) & "|0|7|", "[Settings]", "WarnDayBefore=True"})}
+                              ({"[TankList]", tomorrow, "[Settings]", "WarnDayBefore=True"})}
             Using p = LaunchAtStartup(cfgLines)
                 Assert.False(p.WaitForExit(6000))
                 p.Kill()
