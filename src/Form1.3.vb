@@ -85,7 +85,7 @@ Partial Public Class Form1
                                 Case Is = "Background"
                                     bgImgS.Text = Parts(1)
                                 Case Is = "AutoUpdate"
-                                    updChk.Checked = False
+                                    updChk.Checked = Parts(1)
                             End Select
                         End If
                 End Select

@@ -54,10 +54,16 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
-    Sub ASiteThatDoesNotAnswerGivesAnError()
+    Sub ASiteThatDoesNotAnswerGivesAnErrorAlsoOnTheSavedCheckAtStart()
         Fresh()
         Using f = Start()
             Assert.StartsWith("Internet update ERROR!!", CheckForUpdates(f).Single())
+        End Using
+        Fresh("[TankList]", "Reef|10x10x10|" & Ago(1) & "|0|14|", "[Settings]", "AutoUpdate=True")
+        Dim shown As New List(Of String)
+        Using f = Start(shown)
+            Assert.True(f.updChk.Checked)
+            Assert.StartsWith("Internet update ERROR!!", shown.Single())
         End Using
     End Sub
 End Class
