@@ -79,7 +79,7 @@ Partial Public Class Form1
                     Exit Sub
                 End Try
                 UpdStats("Downloaded, configure for change...")
-                My.Computer.FileSystem.WriteAllText(My.Computer.FileSystem.CombinePath(Application.StartupPath, "TankMate_upd.bat"), "@echo off" & vbCrLf & "del TankMate.exe" & vbCrLf & "rename TankMate_Latest.exe TankMate.exe" & vbCrLf & "TankMate.exe" & vbCrLf & "exit", False)
+                My.Computer.FileSystem.WriteAllText(My.Computer.FileSystem.CombinePath(Application.StartupPath, "TankMate_upd.bat"), "@echo off" & vbCrLf & "cd /d ""%~dp0""" & vbCrLf & ":wait" & vbCrLf & "del TankMate.exe" & vbCrLf & "if exist TankMate.exe goto wait" & vbCrLf & "rename TankMate_Latest.exe TankMate.exe" & vbCrLf & "TankMate.exe" & vbCrLf & "exit", False)
                 UpdStats("Write Readme.txt")
                 My.Computer.FileSystem.WriteAllText(My.Computer.FileSystem.CombinePath(Application.StartupPath, "Readme.txt"), d, False)
                 UpdStats("ok...")
