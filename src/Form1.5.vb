@@ -40,7 +40,7 @@ Partial Public Class Form1
         Dim a As Array : Dim Wver As Integer : Dim Whist As Integer : Dim Lver As Integer : Dim Lhist As Integer
         Dim w2c As New System.Net.WebClient : Dim fnd As Boolean = False : UpdStatus.Text = ""
         a = VERLAB.Text.Split(".") : Wver = a(0) : Whist = a(1)
-        If (TypeOf (sender) Is Button) = False Then Me.Tab1.TabIndex = 1
+        If (TypeOf (sender) Is Button) = False Then Me.Tab1.SelectedIndex = 1
         UpdStats("Downloading version info...")
         Dim d As String, w As String
         Try
@@ -97,7 +97,7 @@ Partial Public Class Form1
                 Me.UpdStatus.Text = "Your Version is" & vbCrLf & "up to date" : Me.updateB.Enabled = False
                 Exit Sub
             Else
-                Me.Tab1.TabIndex = 0
+                Me.Tab1.SelectedIndex = 0
             End If
         End If
         Me.UpdStatus.Text = "Click ""Update"" to check" & vbCrLf & "if a newer version exists"
