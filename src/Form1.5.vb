@@ -118,7 +118,7 @@ Partial Public Class Form1
     Private Sub trans_Scroll(sender As System.Object, e As System.Windows.Forms.ScrollEventArgs) Handles trans.Scroll
         If hold = True Then Exit Sub
         Dim v As String
-        If trans.Value = 100 Then v = "1" Else v = "0." & trans.Value
+        If trans.Value = 100 Then v = "1" Else v = trans.Value / 100
         Me.Opacity = CDbl(v)
         Me.OpL.Text = trans.Value & "%"
     End Sub
