@@ -133,7 +133,7 @@ Partial Public Class Form1
     End Sub
     Sub setbackground(fname As String)
         If My.Computer.FileSystem.FileExists(fname) = False Then MsgBox("File Not Found!!!" & vbCrLf & fname) : Exit Sub
-        Dim img As Image
+        Dim img As Image, old As Image = Me.BackgroundImage
         Try
             img = Image.FromFile(fname)
             If (img.Size.Width + 100) > Me.Size.Width Or (img.Size.Height + 50) > Me.Size.Height Then
@@ -143,6 +143,7 @@ Partial Public Class Form1
             Me.BackgroundImage = img
             MainTab.BackgroundImage = img
             SettingsTab.BackgroundImage = img
+            If old IsNot Nothing Then old.Dispose()
         Catch ex As Exception
             MsgBox("Background Image ERROR!!" & vbCrLf & ex.Message)
             Exit Sub
