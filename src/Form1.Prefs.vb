@@ -1,7 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ' In your form's declaration, add these four:
     Private Const appS As String = "MyTanks"
 
     Public Sub getPrefs()
@@ -15,7 +14,7 @@ Partial Public Class Form1
         TList.GridLines = CBool(GetSetting(appN, appConf, "GridLines", "1"))
         trans.Value = CInt(GetSetting(appN, appConf, "Opacity", "100"))
         ds2.Checked = CBool(GetSetting(appN, appConf, "TrueDate", "True"))
-        Dim sArray, vArray, Parts As Array, Num, st As String
+        Dim sArray, vArray, Parts As Array, Nme, st As String
         Dim SLine As ListViewItem
         ' When the config file exists it is the only source of tanks; registry settings read above
         ' act as defaults that its [Settings] section can override.
@@ -45,10 +44,10 @@ Partial Public Class Form1
                                 ' "x"-separated dimensions, start date, a fourth field, days, and
                                 ' tag.
                                 Parts = Split(st, "|")
-                                Num = Parts(0)
+                                Nme = Parts(0)
                                 vArray = Split(Parts(1), "x")
                                 SLine = New ListViewItem
-                                SLine = TList.Items.Add(Num)
+                                SLine = TList.Items.Add(Nme)
                                 SLine.SubItems.Add(Parts(1))
                                 SLine.SubItems.Add(CStr(ltrs(vArray(0), vArray(1), vArray(2))))
                                 SLine.SubItems.Add(Parts(2))
@@ -101,10 +100,10 @@ Partial Public Class Form1
                 While st <> ""
                     'This data is Name|Size|Greens|Reds|Lasts until
                     Parts = Split(st.Replace(vbLf, ""), "|")
-                    Num = Parts(0)
+                    Nme = Parts(0)
                     vArray = Split(Parts(1), "x")
                     SLine = New ListViewItem
-                    SLine = TList.Items.Add(Num)
+                    SLine = TList.Items.Add(Nme)
                     SLine.SubItems.Add(Parts(1))
                     SLine.SubItems.Add(CStr(ltrs(vArray(0), vArray(1), vArray(2))))
                     SLine.SubItems.Add(Parts(2))

@@ -1,7 +1,7 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Const c2i As Double = 2.54
+    Private Const cmPerInch As Double = 2.54
     Private Const appN As String = "TankMate"
     Private Const appConf As String = "Config"
 
@@ -10,9 +10,9 @@ Partial Public Class Form1
     ''' is rounded to a whole number, e.g. 10x10x10 in = 16387.064 cm³ = 16.387 → 16 litres.
     ''' </summary>
     Public Function ltrs(ByVal c1 As Integer, ByVal c2 As Integer, ByVal c3 As Integer) As Integer
-        Dim d1 As Double = c1 * c2i
-        Dim d2 As Double = c2 * c2i
-        Dim d3 As Double = c3 * c2i
+        Dim d1 As Double = c1 * cmPerInch
+        Dim d2 As Double = c2 * cmPerInch
+        Dim d3 As Double = c3 * cmPerInch
         Dim vol As Integer = ((d1 * d2) * d3) / 1000
         Return vol
     End Function
@@ -30,9 +30,9 @@ Partial Public Class Form1
         ' litres gives 3.52 → 4 UK and 4.23 → 4 US gallons.
         Dim uk As Integer = ltr * 0.219969157
         Dim us As Integer = ltr * 0.264172052
-        wl.Text = (wv.Value * c2i) & " cm"
-        hl.Text = (hv.Value * c2i) & " cm"
-        dl.Text = (dv.Value * c2i) & " cm"
+        wl.Text = (wv.Value * cmPerInch) & " cm"
+        hl.Text = (hv.Value * cmPerInch) & " cm"
+        dl.Text = (dv.Value * cmPerInch) & " cm"
         inf.Text = "Approx " & ltr & " Litres" & vbLf & uk & " UK Gallons" & vbLf & us & " US Gallons"
     End Sub
 
