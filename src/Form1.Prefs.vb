@@ -46,7 +46,6 @@ Partial Public Class Form1
                                 Parts = Split(st, "|")
                                 Nme = Parts(0)
                                 vArray = Split(Parts(1), "x")
-                                SLine = New ListViewItem
                                 SLine = TList.Items.Add(Nme)
                                 SLine.SubItems.Add(Parts(1))
                                 SLine.SubItems.Add(CStr(ltrs(vArray(0), vArray(1), vArray(2))))
@@ -102,7 +101,6 @@ Partial Public Class Form1
                     Parts = Split(st.Replace(vbLf, ""), "|")
                     Nme = Parts(0)
                     vArray = Split(Parts(1), "x")
-                    SLine = New ListViewItem
                     SLine = TList.Items.Add(Nme)
                     SLine.SubItems.Add(Parts(1))
                     SLine.SubItems.Add(CStr(ltrs(vArray(0), vArray(1), vArray(2))))

@@ -19,7 +19,6 @@ Partial Public Class Form1
                 Line = Split(Entry, "|")
                 Nme = Line(0)
                 Dimens = Split(Line(1), "x")
-                itm = New ListViewItem
                 itm = TList.Items.Add(Nme)
                 itm.SubItems.Add(Line(1))
                 itm.SubItems.Add(ltrs(Dimens(0), Dimens(1), Dimens(2)))

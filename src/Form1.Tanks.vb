@@ -32,7 +32,6 @@ Partial Public Class Form1
         getPrefs()
         If bgImgS.Text <> "" Then setbackground(bgImgS.Text)
         If TList.Items.Count > 0 And Not DontCheckCB.Checked Then
-            t = New Date
             cnt = 0
             For Each li In TList.Items
                 t = CDate(li.SubItems(3).Text)
@@ -97,7 +96,7 @@ Partial Public Class Form1
     ''' 6 next due date. Tag holds the comment. Other code indexes these positions directly.
     ''' </summary>
     Private Sub AdB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdB.Click
-        Dim li As New ListViewItem
+        Dim li As ListViewItem
         li = TList.Items.Add("New Tank")
         li.SubItems.Add(wv.Value & "x" & hv.Value & "x" & dv.Value)
         li.SubItems.Add(ltrs(CInt(wv.Value), CInt(hv.Value), CInt(dv.Value)))
@@ -123,7 +122,6 @@ Partial Public Class Form1
     ''' 255, green and blue 55.
     ''' </summary>
     Function colorpercent(ByVal mv As Integer, ByVal cv As Integer) As Color
-        colorpercent = New Color
         Dim red, Green, Blue, Alpha As Byte
         Dim ptc As Integer = cv / mv * 100
         Dim rflt As Integer
@@ -135,7 +133,7 @@ Partial Public Class Form1
         colorpercent = Color.FromArgb(Alpha, red, Green, Blue)
     End Function
     Private Sub TList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TList.SelectedIndexChanged
-        Dim DW As Integer, dt As New Date
+        Dim DW As Integer, dt As Date
         Dim lvi As ListViewItem
         If TList.SelectedItems.Count = 0 Then
             SetSZ.Visible = False
@@ -220,7 +218,6 @@ Partial Public Class Form1
     Private Sub WCB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WCB.Click
         Dim d As Date
         Dim DW As Integer
-        d = New Date
         d = CDate(TList.SelectedItems.Item(0).SubItems(3).Text)
         DW = DateDiff(DateInterval.Day, d, Today)
         ' When the change is later than the interval allows, ds1 picks the new date. For example,
